@@ -334,7 +334,7 @@ Public Class frmListaTaglio
         ' measure plus blade to fit on an empty bar. Example: 6460 - 14.14 = 6445.86.
         Dim MisLunga As Single = Val(txtLunghezzaBarra.Text) - Val(txtScartoInizio.Text) - Val(txtScartoFine.Text) - Lama
 
-        If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And DatiElenco.CurrentCell.Value > MisLunga Then
+        If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And DatiElenco.CurrentCell.Value <> "" AndAlso DatiElenco.CurrentCell.Value > MisLunga Then
             txtLunghezzaUtile.BackColor = Color.Gold
             lblLunghezzaUtile.BackColor = Color.Gold
             Mex = MsgBox("La misura deve essere minore o uguale alla Lunghezza Utile", MsgBoxStyle.OkOnly, "Errore!")
