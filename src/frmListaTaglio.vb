@@ -329,16 +329,23 @@ Public Class frmListaTaglio
 
     Private Sub DatiElenco_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatiElenco.CellEndEdit
         Dim Mex As String
+        ' Under Mono a measure typed into the new row reaches its cell only after this event, once the
+        ' row has been added: the check then runs on that row.
+        Dim Riga As DataGridViewRow = DatiElenco.Rows(e.RowIndex)
+        If Riga.IsNewRow Then
+            BeginInvoke(New MethodInvoker(Sub() If Riga.Index >= 0 AndAlso Not Riga.IsNewRow Then DatiElenco_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, Riga.Index))))
+            Exit Sub
+        End If
         SpessoreLama()
         ' The longest allowed piece is the useful length minus Lama, since the optimiser needs
         ' measure plus blade to fit on an empty bar. Example: 6460 - 14.14 = 6445.86.
         Dim MisLunga As Single = Val(txtLunghezzaBarra.Text) - Val(txtScartoInizio.Text) - Val(txtScartoFine.Text) - Lama
 
-        If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And DatiElenco.CurrentCell.Value <> "" AndAlso DatiElenco.CurrentCell.Value > MisLunga Then
+        If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value <> "" AndAlso DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value > MisLunga Then
             txtLunghezzaUtile.BackColor = Color.Gold
             lblLunghezzaUtile.BackColor = Color.Gold
             Mex = MsgBox("La misura deve essere minore o uguale alla Lunghezza Utile", MsgBoxStyle.OkOnly, "Errore!")
-            DatiElenco.CurrentCell.Value = ""
+            DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value = ""
         End If
         ' Runs after the modal message box closes, so the gold shows only while the box is open.
         txtLunghezzaUtile.BackColor = Color.White
