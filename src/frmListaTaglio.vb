@@ -333,7 +333,7 @@ Public Class frmListaTaglio
         ' row has been added: the check then runs on that row.
         Dim Riga As DataGridViewRow = DatiElenco.Rows(e.RowIndex)
         If Riga.IsNewRow Then
-            BeginInvoke(New MethodInvoker(Sub() If Riga.Index >= 0 AndAlso Not Riga.IsNewRow Then DatiElenco_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, Riga.Index))))
+            BeginInvoke(New MethodInvoker(Sub() If DatiElenco.Rows.IndexOf(Riga) >= 0 AndAlso Not Riga.IsNewRow Then DatiElenco_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, Riga.Index))))
             Exit Sub
         End If
         SpessoreLama()
