@@ -601,6 +601,9 @@ Public Class frmListaTaglio
                     End If
 
                 Loop Until rig(i) = "ListaTaglio"
+                ' The cell in edit mode now holds the first loaded size, while its editor still holds
+                ' the empty text of the new row: the editor is refreshed so its commit keeps the size.
+                DatiElenco.RefreshEdit()
                 ' Every field ends with "/", so the split leaves an empty last element, which this
                 ' upper bound leaves out.
                 For k = i + 1 To rig.Length - 2 Step 6

@@ -72,10 +72,10 @@ Friend Module Utente
         GetType(DataGridView).GetMethod("ProcessDialogKey", Privati).Invoke(griglia, {Keys.Tab})
     End Sub
 
-    ''' <summary>The rows of a grid, new row left out, each as its cells joined by "|".</summary>
+    ''' <summary>The rows of a grid, new row left out, each as its trimmed cells joined by "|".</summary>
     Function Righe(griglia As DataGridView) As List(Of String)
         Return griglia.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
-            Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToList()
+            Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Trim(CStr(c.Value))))).ToList()
     End Function
 
 End Module
