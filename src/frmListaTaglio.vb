@@ -539,7 +539,9 @@ Public Class frmListaTaglio
             End If
         Next
         pagina += 1
-        If pagina < page_number Then
+        ' More pages while list rows are left: page_number counts every page at this page's height
+        ' and with no header row, so it can end the job before the last rows.
+        If k < rTotal - 1 Then
             e.HasMorePages = True
             Secondoriga = e.MarginBounds.Top
         Else
