@@ -1,5 +1,7 @@
 Public Class ListaFileTest
 
+    Private Const Salvare = "Vuoi Salvare la ""Lista di Taglio ?"""
+
     Private Shared Function NuovoFile() As String
         Return IO.Path.Combine(IO.Path.GetTempPath(), "lista_" & Guid.NewGuid().ToString("N") & ".txt")
     End Function
@@ -55,7 +57,6 @@ Public Class ListaFileTest
 
     <Fact>
     Public Sub NuovoChiedeConfermaERiportaIValoriPredefiniti()
-        Const Salvare = "Vuoi Salvare la ""Lista di Taglio ?"""
         Const Nuova = "Vuoi iniziare una nuova lista ?"
         Using f = NuovaFinestra()
             Assert.Equal({Nuova}, Rispondi(Sub() f.tsbNuovo.PerformClick(), DialogResult.No))
@@ -72,7 +73,6 @@ Public Class ListaFileTest
 
     <Fact>
     Public Sub ApriEdEsciChiedonoDiSalvareSoloDopoUnCambio()
-        Const Salvare = "Vuoi Salvare la ""Lista di Taglio ?"""
         Const Uscire = "Vuoi uscire dal programma ?"
         Using f = NuovaFinestra()
             Assert.Empty(Rispondi(Sub() f.tsbApri.PerformClick(), DialogResult.Cancel))
