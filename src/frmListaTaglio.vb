@@ -108,6 +108,10 @@ Public Class frmListaTaglio
         Dim Controllo As Exception
         AzzeraMatrici()
         NBarreTotale = 0
+        ' A run that ended in the Catch leaves these behind, so each run starts them afresh.
+        NumPezzi = 0
+        NBarreIn = -1
+        riga = 0
         ' The grid's last row is the new-row placeholder, so Righe is the last data index. With no
         ' data rows it is -1, the arrays are empty, and the first CMisura(inc) below throws into
         ' the Catch.
@@ -131,13 +135,14 @@ Public Class frmListaTaglio
             ' Sorting must come before the scan because Calcola and Aggiorna address sizes by
             ' position in CMisura and CQuantità.
             Riordina()
-            Teorico()
 
             '---Calcolo il numero di pezzi totali da ottimizzare---
             For i = 0 To Righe
                 NumPezzi = NumPezzi + CQuantità(i)
             Next
             Try
+                ' Inside the Try: a bar length of 0 makes the division overflow in CInt.
+                Teorico()
                 Do
                     ' A size is tried only if one piece plus the blade fits in the space left and
                     ' some of it is still to be cut. After Riordina the scan runs shortest first.
@@ -146,6 +151,9 @@ Public Class frmListaTaglio
                     ' After the last row one bar is filled. Aggiorna records it, then the full
                     ' useful length comes back and NBarreIn returns to -1 for the next pattern.
                     If inc = Righe + 1 Then
+                        ' A scan that placed no size, with pieces left, would repeat forever: a size
+                        ' no longer fits on an empty bar, as after the bar was shortened.
+                        If NBarreIn = -1 And NumPezzi <> 0 Then Throw New InvalidOperationException()
                         Aggiorna()
                         inc = 0
                         LBarra = CSng(txtLunghezzaBarra.Text) - CSng(txtScartoInizio.Text) - CSng(txtScartoFine.Text)

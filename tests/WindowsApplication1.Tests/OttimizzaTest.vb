@@ -59,13 +59,25 @@ Public Class OttimizzaTest
 
     <Fact>
     Public Sub OttimizzaSegnalaIDatiMancanti()
+        Const Incompleti = "E' necessario inserire dati completi per una corretta ottimizzazione"
         Using f = NuovaFinestra()
-            Assert.Equal({"E' necessario inserire dati completi per una corretta ottimizzazione"},
-                         Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
+            Assert.Equal({Incompleti}, Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
             f.DatiElenco.Rows.Add("1000")
             Assert.Equal({"Completare l'inserimento dei dati."}, Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
             Assert.Equal("", f.txtNBarre.Text)
             Assert.Empty(Righe(f.ListaTaglio))
+            ' After a run stopped by a gap that is not a number, the next run starts afresh.
+            f.DatiElenco(1, 0).Value = "2"
+            f.txtScarto2Pezzi.Text = "abc"
+            Assert.Equal({Incompleti}, Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
+            f.txtScarto2Pezzi.Text = "20"
+            Assert.Empty(Rispondi(Sub() f.btnOttimizza.PerformClick()))
+            Assert.Equal({"1|Taglio 45° - 45°|6500|4411.72|1000|2"}, Righe(f.ListaTaglio))
+            ' The bar shortened below the size after it was entered, then cleared to 0.
+            For Each barra In {"1000", ""}
+                f.txtLunghezzaBarra.Text = barra
+                Assert.Equal({Incompleti}, Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
+            Next
         End Using
     End Sub
 
