@@ -271,9 +271,9 @@ Public Class frmListaTaglio
     Private Sub GeneraDati()
         '---Routine per il prelevamento dei dati dal DataGridView---
         For i = 0 To Righe
-            ' An untouched cell holds Nothing, which compares equal to "" here, so it also stops
-            ' the copy.
-            If DatiElenco.Item(0, i).Value = "" Or DatiElenco.Item(1, i).Value = "" Then
+            ' An untouched cell holds Nothing, which is not numeric either, so it also stops the
+            ' copy, as does a typed text that the conversion below would throw on.
+            If Not IsNumeric(DatiElenco.Item(0, i).Value) Or Not IsNumeric(DatiElenco.Item(1, i).Value) Then
                 chkDatiCorretti = True
                 MessageBox.Show("Completare l'inserimento dei dati.", "Errore Inserimento", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit For
@@ -349,7 +349,7 @@ Public Class frmListaTaglio
         ' measure plus blade to fit on an empty bar. Example: 6460 - 14.14 = 6445.86.
         Dim MisLunga As Single = Val(txtLunghezzaBarra.Text) - Val(txtScartoInizio.Text) - Val(txtScartoFine.Text) - Lama
 
-        If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value <> "" AndAlso DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value > MisLunga Then
+        If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And IsNumeric(DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value) AndAlso DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value > MisLunga Then
             txtLunghezzaUtile.BackColor = Color.Gold
             lblLunghezzaUtile.BackColor = Color.Gold
             Mex = MsgBox("La misura deve essere minore o uguale alla Lunghezza Utile", MsgBoxStyle.OkOnly, "Errore!")

@@ -54,6 +54,9 @@ Public Class OttimizzaTest
             f.DatiElenco.CurrentCell = f.DatiElenco(0, 0)
             Assert.Empty(Rispondi(Sub() Scrivi(f.DatiElenco, "6445")))
             Assert.Equal("6445", f.DatiElenco(0, 0).Value)
+            f.DatiElenco.CurrentCell = f.DatiElenco(0, 0)
+            Assert.Empty(Rispondi(Sub() Scrivi(f.DatiElenco, "10o0")))
+            Assert.Equal("10o0", f.DatiElenco(0, 0).Value)
         End Using
     End Sub
 
@@ -66,6 +69,8 @@ Public Class OttimizzaTest
             Assert.Equal({"Completare l'inserimento dei dati."}, Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
             Assert.Equal("", f.txtNBarre.Text)
             Assert.Empty(Righe(f.ListaTaglio))
+            f.DatiElenco(1, 0).Value = "2x"
+            Assert.Equal({"Completare l'inserimento dei dati."}, Rispondi(Sub() f.btnOttimizza.PerformClick(), DialogResult.OK))
             ' After a run stopped by a gap that is not a number, the next run starts afresh.
             f.DatiElenco(1, 0).Value = "2"
             f.txtScarto2Pezzi.Text = "abc"
