@@ -506,7 +506,7 @@ Public Class frmListaTaglio
             e.Graphics.DrawString(txtScarto2Pezzi.Text, intestazione, Brushes.Black, Destra + 136, e.MarginBounds.Top + 62 + riga_altezza * 2)
             e.Graphics.DrawString(txtScartoFine.Text, intestazione, Brushes.Black, Destra + 136, e.MarginBounds.Top + 62 + riga_altezza * 3)
             e.Graphics.DrawString(txtSpessoreLama.Text, intestazione, Brushes.Black, Destra + 136, e.MarginBounds.Top + 62 + riga_altezza * 4)
-            e.Graphics.DrawString(cmbTipotaglio.SelectedItem.ToString, intestazione, Brushes.Black, Destra + 136, e.MarginBounds.Top + 62 + riga_altezza * 5)
+            e.Graphics.DrawString(cmbTipotaglio.Text, intestazione, Brushes.Black, Destra + 136, e.MarginBounds.Top + 62 + riga_altezza * 5)
             e.Graphics.DrawString(txtLunghezzaBarra.Text, intestazione, Brushes.Black, Destra + 136, e.MarginBounds.Top + 62 + riga_altezza * 6)
 
         End If
@@ -649,12 +649,12 @@ Public Class frmListaTaglio
             testo &= txtSpessoreLama.Text & "/"
             testo &= txtLunghezzaBarra.Text & "/"
             testo &= txtLunghezzaUtile.Text & "/"
-            testo &= cmbTipotaglio.SelectedItem.ToString & "/"
+            testo &= cmbTipotaglio.Text & "/"
             testo &= "DatiElenco/"
             ' Count - 2 skips the grid's new-row placeholder.
             For i = 0 To DatiElenco.Rows.Count - 2
-                testo &= DatiElenco.Rows(i).Cells(0).Value.ToString & "/"
-                testo &= DatiElenco.Rows(i).Cells(1).Value.ToString & "/"
+                testo &= CStr(DatiElenco.Rows(i).Cells(0).Value) & "/"
+                testo &= CStr(DatiElenco.Rows(i).Cells(1).Value) & "/"
             Next
             testo &= "ListaTaglio/"
             For n = 0 To ListaTaglio.Rows.Count - 2

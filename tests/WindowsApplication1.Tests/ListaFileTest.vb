@@ -45,6 +45,22 @@ Public Class ListaFileTest
         End Using
     End Sub
 
+    ' An untouched quantity cell and a typed cut type, which no item of the list holds.
+    <Fact>
+    Public Sub UnaRigaIncompletaSiSalvaESiRiapre()
+        Dim file = NuovoFile()
+        Using f = NuovaFinestra()
+            f.cmbTipotaglio.SelectedIndex = -1
+            f.cmbTipotaglio.Text = "Taglio"
+            f.DatiElenco.Rows.Add("1500")
+            Assert.Empty(Rispondi(Sub() f.tsbSalva.PerformClick(), file))
+        End Using
+        Using f = NuovaFinestra()
+            Assert.Empty(Rispondi(Sub() f.tsbApri.PerformClick(), file))
+            Assert.Equal({"Taglio", "1500|"}, {f.cmbTipotaglio.Text, Righe(f.DatiElenco).Single()})
+        End Using
+    End Sub
+
     <Fact>
     Public Sub UnFileSenzaListaTaglioNonSiApre()
         Dim file = NuovoFile()

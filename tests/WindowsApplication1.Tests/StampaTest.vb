@@ -25,6 +25,8 @@ Public Class StampaTest
     <Fact>
     Public Sub UnaListaLungaVaSuPiuPagineEOgniStampaRiparteDallaPrima()
         Using f = NuovaFinestra()
+            f.cmbTipotaglio.SelectedIndex = -1
+            f.cmbTipotaglio.Text = "Taglio"
             For i = 1 To 87
                 f.ListaTaglio.Rows.Add("1", "Taglio 45° - 45°", "6500", "10.00", CStr(i), "1")
             Next
