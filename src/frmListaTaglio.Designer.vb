@@ -525,7 +525,7 @@ Partial Class frmListaTaglio
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.DefaultExt = "*.txt"
+        Me.OpenFileDialog1.DefaultExt = "txt"
         Me.OpenFileDialog1.Filter = "Text Files(*.txt)|*.txt|All files (*.*)|*.*"
         Me.OpenFileDialog1.Title = "Apro Lista di Taglio"
         '

@@ -557,6 +557,9 @@ Public Class frmListaTaglio
             k = 0
             pagina = 0
         End If
+        intestazione.Dispose()
+        intestazione_bold.Dispose()
+        titolo.Dispose()
     End Sub
 
     ''' <summary>
