@@ -25,6 +25,7 @@ Public Class StampaTest
     <Fact>
     Public Sub UnaListaLungaVaSuPiuPagineEOgniStampaRiparteDallaPrima()
         Using f = NuovaFinestra()
+            ' A typed cut type, which no item of the list holds.
             f.cmbTipotaglio.SelectedIndex = -1
             f.cmbTipotaglio.Text = "Taglio"
             For i = 1 To 87
