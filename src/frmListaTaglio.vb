@@ -301,11 +301,8 @@ Public Class frmListaTaglio
             txtSpessoreLama.Text = "0"
         End If
 
-        Dim Box1 As String
-        Box1 = cmbTipotaglio.SelectedItem()
-
         ' With nothing selected no case matches, and Lama keeps its previous value.
-        Select Case Box1
+        Select Case cmbTipotaglio.SelectedItem
             Case Is = "Taglio 45° - 45°"
                 Lama = Val(txtSpessoreLama.Text) * 2 * Math.Sqrt(2)
             Case Is = "Taglio 45° - 90°"
@@ -331,12 +328,10 @@ Public Class frmListaTaglio
     End Sub
 
     Private Sub DatiElenco_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatiElenco.CellContentClick
-        Dim Colonna As Integer = e.ColumnIndex
 
     End Sub
 
     Private Sub DatiElenco_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatiElenco.CellEndEdit
-        Dim Mex As String
         ' Under Mono a measure typed into the new row reaches its cell only after this event, once the
         ' row has been added: the check then runs on that row.
         Dim Riga As DataGridViewRow = DatiElenco.Rows(e.RowIndex)
@@ -352,7 +347,7 @@ Public Class frmListaTaglio
         If DatiElenco.Columns.Item(e.ColumnIndex).Name = "Misura" And IsNumeric(DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value) AndAlso DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value > MisLunga Then
             txtLunghezzaUtile.BackColor = Color.Gold
             lblLunghezzaUtile.BackColor = Color.Gold
-            Mex = MsgBox("La misura deve essere minore o uguale alla Lunghezza Utile", MsgBoxStyle.OkOnly, "Errore!")
+            MsgBox("La misura deve essere minore o uguale alla Lunghezza Utile", MsgBoxStyle.OkOnly, "Errore!")
             DatiElenco.Item(e.ColumnIndex, e.RowIndex).Value = ""
         End If
         ' Runs after the modal message box closes, so the gold shows only while the box is open.
@@ -512,7 +507,7 @@ Public Class frmListaTaglio
         End If
 
         For Each icolonne In ListaTaglio.Columns
-            size = e.Graphics.MeasureString(icolonne.HeaderText.ToString, intestazione)
+            size = e.Graphics.MeasureString(icolonne.HeaderText, intestazione)
             c = (icolonne.Width - size.Width) / 2
             Dim Rectangle = New Rectangle(Destra, Secondoriga, icolonne.Width, riga_altezza)
             e.Graphics.DrawRectangle(Pens.Black, Rectangle)
@@ -535,7 +530,7 @@ Public Class frmListaTaglio
                         strValue = ListaTaglio.Rows(varie).Cells(jColonne.Name).Value.ToString
                     Else : strValue = ""
                     End If
-                    size = e.Graphics.MeasureString(strValue.ToString, intestazione)
+                    size = e.Graphics.MeasureString(strValue, intestazione)
                     c = (jColonne.Width - size.Width) / 2
                     Dim Rectangle = New Rectangle(Destra, Secondoriga, jColonne.Width, riga_altezza)
                     e.Graphics.DrawRectangle(Pens.Black, Rectangle)
