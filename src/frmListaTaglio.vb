@@ -21,7 +21,7 @@ Public Class frmListaTaglio
     Dim sMisura(10000) As String
     Dim sQuantità(10000) As String
 
-    Dim chkDatiCorretti As Boolean          'Verificante l'inserimento corretto dei dati
+    Dim chkDatiIncompleti As Boolean        'Vero se l'inserimento dei dati è incompleto
     Dim testo As String
     Dim chkListaVariata As Boolean = False  'Verifica per la variazione alla lista di taglio
 
@@ -32,7 +32,7 @@ Public Class frmListaTaglio
     Private Sub Inizializza()
         '---Procedura per inizializzare il programma---
         AzzeraMatrici()
-        chkDatiCorretti = False
+        chkDatiIncompleti = False
         txtNTeorico.Text = ""                           'Inizializzazioni dei texboxes
         txtNBarre.Text = ""
         txtLunghezzaBarra.Text = "6500"
@@ -127,8 +127,8 @@ Public Class frmListaTaglio
 
         ' GeneraDati sets this flag when a cell is empty. It is cleared here so the next click
         ' checks the data again.
-        If chkDatiCorretti Then
-            chkDatiCorretti = False
+        If chkDatiIncompleti Then
+            chkDatiIncompleti = False
             Exit Sub
         Else
 
@@ -259,12 +259,12 @@ Public Class frmListaTaglio
     ''' </summary>
     Private Sub Teorico()
         '---Calcola le barre se non nascessero problemi di ottimizzaione---
-        Dim Quantità As Integer
+        Dim LunghezzaTotale As Integer
         For i = 0 To Righe
-            ' Quantità is an Integer, so each running total is rounded to a whole number.
-            Quantità = Quantità + (CMisura(i) * CQuantità(i))
+            ' LunghezzaTotale is an Integer, so each running total is rounded to a whole number.
+            LunghezzaTotale = LunghezzaTotale + (CMisura(i) * CQuantità(i))
         Next
-        txtNTeorico.Text = CInt(Quantità / txtLunghezzaBarra.Text) + 1
+        txtNTeorico.Text = CInt(LunghezzaTotale / txtLunghezzaBarra.Text) + 1
 
     End Sub
 
@@ -274,7 +274,7 @@ Public Class frmListaTaglio
             ' An untouched cell holds Nothing, which is not numeric either, so it also stops the
             ' copy, as does a typed text that the conversion below would throw on.
             If Not IsNumeric(DatiElenco.Item(0, i).Value) Or Not IsNumeric(DatiElenco.Item(1, i).Value) Then
-                chkDatiCorretti = True
+                chkDatiIncompleti = True
                 MessageBox.Show("Completare l'inserimento dei dati.", "Errore Inserimento", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit For
             Else
@@ -334,9 +334,9 @@ Public Class frmListaTaglio
     Private Sub DatiElenco_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DatiElenco.CellEndEdit
         ' Under Mono a measure typed into the new row reaches its cell only after this event, once the
         ' row has been added: the check then runs on that row.
-        Dim Riga As DataGridViewRow = DatiElenco.Rows(e.RowIndex)
-        If Riga.IsNewRow Then
-            BeginInvoke(New MethodInvoker(Sub() If DatiElenco.Rows.IndexOf(Riga) >= 0 AndAlso Not Riga.IsNewRow Then DatiElenco_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, Riga.Index))))
+        Dim RigaElenco As DataGridViewRow = DatiElenco.Rows(e.RowIndex)
+        If RigaElenco.IsNewRow Then
+            BeginInvoke(New MethodInvoker(Sub() If DatiElenco.Rows.IndexOf(RigaElenco) >= 0 AndAlso Not RigaElenco.IsNewRow Then DatiElenco_CellEndEdit(sender, New DataGridViewCellEventArgs(e.ColumnIndex, RigaElenco.Index))))
             Exit Sub
         End If
         SpessoreLama()
@@ -453,29 +453,29 @@ Public Class frmListaTaglio
         Dim size As SizeF
         Static k As Integer
         Static pagina As Integer
-        Dim righe As Integer
+        Dim righePagina As Integer
         Dim Destra As Integer
         Dim Secondoriga As Integer
         Dim titolo As New System.Drawing.Font("Microsoft Sans Serif", 18, System.Drawing.FontStyle.Bold)
         Dim c As Integer
         Dim icolonne As DataGridViewColumn
         Dim jColonne As DataGridViewColumn
-        Dim varie As Integer
+        Dim n As Integer
         Dim rTotal As Integer = ListaTaglio.Rows.Count
         ' The first page keeps 260 units below the top margin for the title, the settings table
         ' and the cut image.
         If pagina = 0 Then
             Secondoriga = e.MarginBounds.Top + 260
-            righe = (e.MarginBounds.Height - 260) / riga_altezza
+            righePagina = (e.MarginBounds.Height - 260) / riga_altezza
         Else
             Secondoriga = e.MarginBounds.Top
-            righe = e.MarginBounds.Height / riga_altezza
+            righePagina = e.MarginBounds.Height / riga_altezza
         End If
         Dim page_number As Integer
-        If rTotal Mod righe > 0 Then
-            page_number = rTotal \ righe + 1
+        If rTotal Mod righePagina > 0 Then
+            page_number = rTotal \ righePagina + 1
         Else
-            page_number = rTotal \ righe
+            page_number = rTotal \ righePagina
         End If
         ' Centres a block 600 units wide, the sum of the list columns (80+100+120+120+100+80).
         Destra = ((e.MarginBounds.Width - 600) / 2) + e.MarginBounds.Left
@@ -517,17 +517,17 @@ Public Class frmListaTaglio
 
         Secondoriga += riga_altezza
         Dim strValue As String = ""
-        ' One row of the page goes to the headers, hence righe - 2. Index rTotal - 1 is the grid's
-        ' new-row placeholder, where printing stops.
-        For varie = k To (k + righe - 2)
+        ' One row of the page goes to the headers, hence righePagina - 2. Index rTotal - 1 is the
+        ' grid's new-row placeholder, where printing stops.
+        For n = k To (k + righePagina - 2)
             Destra = ((e.MarginBounds.Width - 600) / 2) + e.MarginBounds.Left
-            If varie = (rTotal - 1) Then
+            If n = (rTotal - 1) Then
                 e.HasMorePages = False
                 Exit For
             Else
                 For Each jColonne In ListaTaglio.Columns
-                    If ListaTaglio.Rows(varie).Cells(jColonne.Name).Value <> "" Then
-                        strValue = ListaTaglio.Rows(varie).Cells(jColonne.Name).Value.ToString
+                    If ListaTaglio.Rows(n).Cells(jColonne.Name).Value <> "" Then
+                        strValue = ListaTaglio.Rows(n).Cells(jColonne.Name).Value.ToString
                     Else : strValue = ""
                     End If
                     size = e.Graphics.MeasureString(strValue, intestazione)
