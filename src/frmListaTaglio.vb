@@ -125,8 +125,8 @@ Public Class frmListaTaglio
         SpessoreLama()
         GeneraDati()
 
-        ' GeneraDati sets this flag when a cell is empty. It is cleared here so the next click
-        ' checks the data again.
+        ' GeneraDati sets this flag when a cell is empty or not a number. It is cleared here so the
+        ' next click checks the data again.
         If chkDatiIncompleti Then
             chkDatiIncompleti = False
             Exit Sub
